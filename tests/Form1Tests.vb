@@ -1,0 +1,99 @@
+' Drives the real Form1 as a user would: click Select Image and answer the real open-file dialog.
+Public Class Form1Tests
+
+    Private Shared ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
+
+    ' Clicks Select Image; while the dialog is open, types the path and presses Open,
+    ' or presses Cancel when path is Nothing.
+    Private Shared Sub SelectImage(form As Form, path As String)
+        ' Mono's dialog first asks about a missing ~/Desktop when its last folder is gone.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
+        Using timer As New Timer With {.Interval = 300}
+            AddHandler timer.Tick,
+                Sub()
+                    For Each dialog As Form In Application.OpenForms
+                        If dialog Is form Then Continue For
+                        timer.Stop()
+                        Dim all = Descendants(dialog)
+                        If path IsNot Nothing Then
+                            all.OfType(Of ComboBox)().First(Function(c) c.Focused).Text = path
+                            all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                        Else
+                            all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Cancel").PerformClick()
+                        End If
+                        Return
+                    Next
+                End Sub
+            timer.Start()
+            CType(form.Controls("Button1"), Button).PerformClick()
+        End Using
+    End Sub
+
+    Private Shared Function Descendants(parent As Control) As List(Of Control)
+        Dim all As New List(Of Control)
+        For Each c As Control In parent.Controls
+            all.Add(c)
+            all.AddRange(Descendants(c))
+        Next
+        Return all
+    End Function
+
+    Private Shared Function Rows(form As Form) As Dictionary(Of String, String())
+        Return CType(form.Controls("ListView1"), ListView).Items.Cast(Of ListViewItem)().ToDictionary(
+            Function(i) i.Text, Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Skip(1).Select(Function(s) s.Text).ToArray())
+    End Function
+
+    <Fact>
+    Public Sub StartOpensTheWindowAndClosingItEndsTheProgram()
+        Dim shown As Form = Nothing
+        Using timer As New Timer With {.Interval = 300}
+            AddHandler timer.Tick,
+                Sub()
+                    timer.Stop()
+                    shown = Application.OpenForms(0)
+                    shown.Close()
+                End Sub
+            timer.Start()
+            Call New ExifTest1.My.MyApplication().Run({})
+        End Using
+        Assert.IsType(Of ExifTest1.Form1)(shown)
+        Assert.Equal("EXIF Test1", shown.Text)
+        Assert.True(shown.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub SelectImageListsTheTags()
+        Using form As New ExifTest1.Form1
+            form.Show()
+            SelectImage(form, IO.Path.Combine(Folder, "tagged.jpg"))
+            Assert.NotNull(CType(form.Controls("PictureBox1"), PictureBox).Image)
+            Assert.Equal("tagged.jpg", form.Controls("TextBox1").Text)
+            Dim r = Rows(form)
+            Assert.Equal({"Unsigned Byte (1)", "6", "48"}, r("40091"))           ' XPTitle "Hi" in UTF-16
+            Assert.Equal({"String (2)", "5", "Test" & Chr(0)}, r("271"))          ' Make
+            Assert.Equal({"Unsigned Word (3)", "2", "400"}, r("34855"))          ' ISO, bytes 90 01
+            Assert.Equal({"Unsigned Rational (5)", "8", "not implemented"}, r("282")) ' XResolution
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CancelKeepsThePictureAndAnUntaggedPictureEmptiesTheList()
+        Using form As New ExifTest1.Form1
+            form.Show()
+            SelectImage(form, IO.Path.Combine(Folder, "tagged.jpg"))
+            Dim image = CType(form.Controls("PictureBox1"), PictureBox).Image
+            Dim count = Rows(form).Count
+            Assert.NotEqual(0, count)
+
+            SelectImage(form, Nothing)
+            Assert.Same(image, CType(form.Controls("PictureBox1"), PictureBox).Image)
+            Assert.Equal("tagged.jpg", form.Controls("TextBox1").Text)
+            Assert.Equal(count, Rows(form).Count)
+
+            SelectImage(form, IO.Path.Combine(Folder, "plain.bmp"))
+            Assert.Equal("plain.bmp", form.Controls("TextBox1").Text)
+            Assert.Empty(Rows(form))
+        End Using
+    End Sub
+
+End Class
