@@ -5,7 +5,7 @@ Public Class Form1Tests
 
     ' Clicks Select Image; while the dialog is open, types the path and presses Open,
     ' or presses Cancel when path is Nothing.
-    Private Shared Sub SelectImage(form As Form, path As String)
+    Private Shared Sub SelectImage(form As ExifTest1.Form1, path As String)
         ' Mono's dialog first asks about a missing ~/Desktop when its last folder is gone.
         IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
         Using timer As New Timer With {.Interval = 300}
@@ -15,17 +15,14 @@ Public Class Form1Tests
                         If dialog Is form Then Continue For
                         timer.Stop()
                         Dim all = Descendants(dialog)
-                        If path IsNot Nothing Then
-                            all.OfType(Of ComboBox)().First(Function(c) c.Focused).Text = path
-                            all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
-                        Else
-                            all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Cancel").PerformClick()
-                        End If
+                        If path IsNot Nothing Then all.OfType(Of ComboBox)().First(Function(c) c.Focused).Text = path
+                        Dim answer = If(path Is Nothing, "Cancel", "Open")
+                        all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = answer).PerformClick()
                         Return
                     Next
                 End Sub
             timer.Start()
-            CType(form.Controls("Button1"), Button).PerformClick()
+            form.Button1.PerformClick()
         End Using
     End Sub
 
@@ -38,8 +35,8 @@ Public Class Form1Tests
         Return all
     End Function
 
-    Private Shared Function Rows(form As Form) As Dictionary(Of String, String())
-        Return CType(form.Controls("ListView1"), ListView).Items.Cast(Of ListViewItem)().ToDictionary(
+    Private Shared Function Rows(form As ExifTest1.Form1) As Dictionary(Of String, String())
+        Return form.ListView1.Items.Cast(Of ListViewItem)().ToDictionary(
             Function(i) i.Text, Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Skip(1).Select(Function(s) s.Text).ToArray())
     End Function
 
@@ -66,8 +63,8 @@ Public Class Form1Tests
         Using form As New ExifTest1.Form1
             form.Show()
             SelectImage(form, IO.Path.Combine(Folder, "tagged.jpg"))
-            Assert.NotNull(CType(form.Controls("PictureBox1"), PictureBox).Image)
-            Assert.Equal("tagged.jpg", form.Controls("TextBox1").Text)
+            Assert.NotNull(form.PictureBox1.Image)
+            Assert.Equal("tagged.jpg", form.TextBox1.Text)
             Dim r = Rows(form)
             Assert.Equal({"Unsigned Byte (1)", "6", "48"}, r("40091"))           ' XPTitle "Hi" in UTF-16
             Assert.Equal({"String (2)", "5", "Test" & Chr(0)}, r("271"))          ' Make
@@ -81,17 +78,17 @@ Public Class Form1Tests
         Using form As New ExifTest1.Form1
             form.Show()
             SelectImage(form, IO.Path.Combine(Folder, "tagged.jpg"))
-            Dim image = CType(form.Controls("PictureBox1"), PictureBox).Image
+            Dim image = form.PictureBox1.Image
             Dim count = Rows(form).Count
             Assert.NotEqual(0, count)
 
             SelectImage(form, Nothing)
-            Assert.Same(image, CType(form.Controls("PictureBox1"), PictureBox).Image)
-            Assert.Equal("tagged.jpg", form.Controls("TextBox1").Text)
+            Assert.Same(image, form.PictureBox1.Image)
+            Assert.Equal("tagged.jpg", form.TextBox1.Text)
             Assert.Equal(count, Rows(form).Count)
 
             SelectImage(form, IO.Path.Combine(Folder, "plain.bmp"))
-            Assert.Equal("plain.bmp", form.Controls("TextBox1").Text)
+            Assert.Equal("plain.bmp", form.TextBox1.Text)
             Assert.Empty(Rows(form))
         End Using
     End Sub
