@@ -4,7 +4,16 @@ Public Class Form1
 
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If OpenFileDialog1.FileName <> "" Then
-                PictureBox1.Image() = New System.Drawing.Bitmap(OpenFileDialog1.FileName)
+                Dim previous As System.Drawing.Image = PictureBox1.Image
+                Try
+                    PictureBox1.Image() = New System.Drawing.Bitmap(OpenFileDialog1.FileName)
+                Catch ex As ArgumentException
+                    ' Not an image: keep the picture, name and rows that are shown.
+                    MessageBox.Show(ex.Message, Me.Text)
+                    Exit Sub
+                End Try
+                ' Releases the previous bitmap and its file.
+                If previous IsNot Nothing Then previous.Dispose()
                 TextBox1.Text () = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
                 ' Clears the rows from the previous image. An image with no tags leaves the list
                 ' empty.

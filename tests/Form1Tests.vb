@@ -4,17 +4,26 @@ Public Class Form1Tests
     Private Shared ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
 
     ' Clicks Select Image; while the dialog is open, types the path and presses Open,
-    ' or presses Cancel when path is Nothing.
-    Private Shared Sub SelectImage(form As ExifTest1.Form1, path As String)
+    ' or presses Cancel when path is Nothing. Presses OK on a message box that follows,
+    ' and returns its caption, or Nothing when none was shown.
+    Private Shared Function SelectImage(form As ExifTest1.Form1, path As String) As String
         ' Mono's dialog first asks about a missing ~/Desktop when its last folder is gone.
         IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
+        Dim caption As String = Nothing
+        Dim answered = False
         Using timer As New Timer With {.Interval = 300}
             AddHandler timer.Tick,
                 Sub()
                     For Each dialog As Form In Application.OpenForms
-                        If dialog Is form Then Continue For
-                        timer.Stop()
+                        If dialog Is form OrElse Not dialog.Visible Then Continue For
                         Dim all = Descendants(dialog)
+                        If answered Then
+                            timer.Stop()
+                            caption = dialog.Text
+                            all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                            Return
+                        End If
+                        answered = True
                         If path IsNot Nothing Then all.OfType(Of ComboBox)().First(Function(c) c.Focused).Text = path
                         Dim answer = If(path Is Nothing, "Cancel", "Open")
                         all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = answer).PerformClick()
@@ -24,7 +33,8 @@ Public Class Form1Tests
             timer.Start()
             form.Button1.PerformClick()
         End Using
-    End Sub
+        Return caption
+    End Function
 
     Private Shared Function Descendants(parent As Control) As List(Of Control)
         Dim all As New List(Of Control)
@@ -74,7 +84,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub CancelKeepsThePictureAndAnUntaggedPictureEmptiesTheList()
+    Public Sub CancelOrAFileThatIsNoImageKeepsThePictureAndAnUntaggedPictureEmptiesTheList()
         Using form As New ExifTest1.Form1
             form.Show()
             SelectImage(form, IO.Path.Combine(Folder, "tagged.jpg"))
@@ -83,6 +93,11 @@ Public Class Form1Tests
             Assert.NotEqual(0, count)
 
             SelectImage(form, Nothing)
+            Assert.Same(image, form.PictureBox1.Image)
+            Assert.Equal("tagged.jpg", form.TextBox1.Text)
+            Assert.Equal(count, Rows(form).Count)
+
+            Assert.Equal("EXIF Test1", SelectImage(form, IO.Path.Combine(Folder, "ExifTest1.exe.config")))
             Assert.Same(image, form.PictureBox1.Image)
             Assert.Equal("tagged.jpg", form.TextBox1.Text)
             Assert.Equal(count, Rows(form).Count)
