@@ -17,15 +17,16 @@ Public Class Form1Tests
                     For Each dialog As Form In Application.OpenForms
                         If dialog Is form OrElse Not dialog.Visible Then Continue For
                         Dim all = Descendants(dialog)
+                        Dim answer As String
                         If answered Then
                             timer.Stop()
                             caption = dialog.Text
-                            all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
-                            Return
+                            answer = "OK"
+                        Else
+                            answered = True
+                            If path IsNot Nothing Then all.OfType(Of ComboBox)().First(Function(c) c.Focused).Text = path
+                            answer = If(path Is Nothing, "Cancel", "Open")
                         End If
-                        answered = True
-                        If path IsNot Nothing Then all.OfType(Of ComboBox)().First(Function(c) c.Focused).Text = path
-                        Dim answer = If(path Is Nothing, "Cancel", "Open")
                         all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = answer).PerformClick()
                         Return
                     Next
