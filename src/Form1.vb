@@ -6,7 +6,7 @@ Public Class Form1
             If OpenFileDialog1.FileName <> "" Then
                 Dim previous As System.Drawing.Image = PictureBox1.Image
                 Try
-                    PictureBox1.Image() = New System.Drawing.Bitmap(OpenFileDialog1.FileName)
+                    PictureBox1.Image = New System.Drawing.Bitmap(OpenFileDialog1.FileName)
                 Catch ex As ArgumentException
                     ' Not an image: keep the picture, name and rows that are shown.
                     MessageBox.Show(ex.Message, Me.Text)
@@ -14,7 +14,7 @@ Public Class Form1
                 End Try
                 ' Releases the previous bitmap and its file.
                 If previous IsNot Nothing Then previous.Dispose()
-                TextBox1.Text () = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
+                TextBox1.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
                 ' Clears the rows from the previous image. An image with no tags leaves the list
                 ' empty.
                 ListView1.Items.Clear()
@@ -22,8 +22,8 @@ Public Class Form1
                     Dim pi As System.Drawing.Imaging.PropertyItem = PictureBox1.Image.GetPropertyItem(id)
 
                     Dim lvi As New ListViewItem
-                    lvi.Text() = id.ToString()
-                    Dim bytes() As Byte = pi.Value()
+                    lvi.Text = id.ToString()
+                    Dim bytes() As Byte = pi.Value
                     Dim value As String = String.Empty
                     Select Case pi.Type
                         Case 1
@@ -74,7 +74,7 @@ Public Class Form1
 
                     End Select
                     ' Sub-items must be added in column order: ID, Type, Length, Value.
-                    lvi.SubItems.Add(pi.Len().ToString())
+                    lvi.SubItems.Add(pi.Len.ToString())
                     lvi.SubItems.Add(value)
 
 
