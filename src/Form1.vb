@@ -42,8 +42,7 @@ Public Class Form1
                             ' Tag values are little-endian, so the second byte is the high one.
                             ' For example, bytes {&H10, &H01} give 1*256 + 16 = 272. Only the
                             ' first value of a multi-value tag is shown.
-                            Dim val As Integer = (bytes(1) * 256 + bytes(0))
-                            value = val.ToString()
+                            value = (bytes(1) * 256 + bytes(0)).ToString()
                         Case 4
                             lvi.SubItems.Add("Unsigned Integer (4)")
                             value = "not implemented"
